@@ -114,6 +114,7 @@ Public Class formMain
     Private Sub LoadLanguage(ByVal L As String)
         Cursor = Cursors.WaitCursor
         'Carica la lingua scelta
+        Dim PreviousLang As language = Lang
         Lang = New language
         Lang = Lang.Load(My.Application.Info.DirectoryPath & "\language\" & L)
         'Traduce
@@ -122,6 +123,8 @@ Public Class formMain
             'Memorizza
             AppSettings.language = L
         Catch
+            ' A file that is not valid loads as Nothing: the program goes on in the previous language.
+            Lang = PreviousLang
             MessageBox.Show("Language file corrupted or not valid: " & L, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
