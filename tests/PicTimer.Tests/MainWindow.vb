@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Opens the main window as the program does, and after each test closes what is still open and
 ''' removes the files the test made and the settings.xml that closing writes beside the executable.
