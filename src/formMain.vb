@@ -30,6 +30,8 @@ Public Class formMain
         'Load the settings file
         If IO.File.Exists(My.Application.Info.DirectoryPath & "\settings.xml") Then
             AppSettings = AppSettings.Load(My.Application.Info.DirectoryPath & "\settings.xml")
+            ' Settings that are not valid XML load as Nothing: the defaults are used instead.
+            If AppSettings Is Nothing Then AppSettings = New PicTimer.settings
         Else
             ' Without a settings file, english.lang is the language used.
             AppSettings.language = "english.lang"
@@ -53,7 +55,13 @@ Public Class formMain
 
         'Applica la traduzione corrente scelta nei settings (File XML con Lingua Corrente)
         If IO.File.Exists(My.Application.Info.DirectoryPath & "\language\" & AppSettings.language) Then
+            Dim PreviousLang As language = Lang
             Lang = Lang.Load(My.Application.Info.DirectoryPath & "\language\" & AppSettings.language)
+            If Lang Is Nothing Then
+                ' A file that is not valid loads as Nothing: the program starts in the default language.
+                Lang = PreviousLang
+                MessageBox.Show("Language file corrupted or not valid: " & AppSettings.language, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
         Else
             MessageBox.Show("Language file not found: " & AppSettings.language & "." & vbCrLf & "Reinstall the program", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
@@ -75,8 +83,9 @@ Public Class formMain
                 ' A flag is shown only at 16x11 pixels, and ImageScaling None keeps it at that
                 ' size.
                 If FlagImage.Height = 11 And FlagImage.Width = 16 Then
-                    menuitem.Image = Drawing.Image.FromFile(FlagPath)
+                    menuitem.Image = FlagImage
                     menuitem.ImageScaling = ToolStripItemImageScaling.None
+                Else
                     FlagImage.Dispose()
                 End If
             End If
@@ -295,8 +304,7 @@ Public Class formMain
 
         'Calcola le varie combinazioni applicando i dati trovati sulle righe della DataGrid
         RealTime = 0 : BestErrPerc = 0 : ErrPerc = 0
-        ' If no row is valid, the index stays 0, and the check after the loop decides by row 0's
-        ' preload.
+        ' If no row is valid, the index stays 0, and the check after the loop shows a warning.
         Dim BestPSIndex As Byte = 0
         Dim HaveValidValue As Boolean = False
         For i As Byte = 0 To PSArray.GetUpperBound(0)
@@ -347,7 +355,7 @@ Public Class formMain
             End If
         Next
         'Setta la riga rilevante l'unica compatibile col preload
-        If DG1.Item(1, BestPSIndex).Value >= 0 Then
+        If HaveValidValue Then
             DG1.Rows.Item(BestPSIndex).DefaultCellStyle = MatchStyle
         Else
             MessageBox.Show(Lang.err_novalidvalues, Lang.warning, MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -413,7 +421,7 @@ Public Class formMain
                     txtTimeObtained.Text = (TimeObtained * 10 ^ DT).ToString("F4")
                     'Calcolo errore 
                     'Formula %err =((TempoEsatto - TempoVoluto) / TempoVoluto) * 100
-                    If txtTimeWanted.TextLength > 0 Then
+                    If txtTimeWanted.TextLength > 0 And IsNumeric(txtTimeWanted.Text) Then
                         Dim ErrPerc As Double = 0
                         Dim TimeWanted As Double = CType(txtTimeWanted.Text, Double) / (10 ^ DT)
                         ' The error is signed: a positive value means the real time is longer than

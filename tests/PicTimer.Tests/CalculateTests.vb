@@ -65,6 +65,11 @@ Public Class CalculateTests
         Assert.Equal(6D, Main.txtTMR0Val.Value)
         Assert.Equal("2" & Sep & "0000", Main.txtTimeObtained.Text)
         Assert.Equal("Error related to 1mS: 100" & Sep & "00%", Main.lblErrore.Text)
+        ' Pasted text skips the typing filter: the time is still worked out, with no error shown.
+        Main.txtTimeWanted.Text = "abc"
+        Main.cmbPS.SelectedIndex = 2
+        Assert.Equal("1" & Sep & "0000", Main.txtTimeObtained.Text)
+        Assert.Equal("", Main.lblErrore.Text)
     End Sub
 
     <Fact>

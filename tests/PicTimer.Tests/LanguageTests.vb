@@ -31,5 +31,9 @@ Public Class LanguageTests
         WithDialog(AddressOf Main.menuAbout.PerformClick, Sub(Dialog) Assert.Equal("Tradotto da Test", DirectCast(Dialog, PicTimer.formAbout).lblTranslationBy.Text))
         Main.Close()
         Assert.Contains("<language>test.lang</language>", IO.File.ReadAllText(IO.Path.Combine(Dir, "settings.xml")))
+        ' Stored as the language, the same file leaves the language held before at the next start.
+        Make("settings.xml", "<settings><language>broken.lang</language></settings>")
+        Assert.Equal("Error|Language file corrupted or not valid: broken.lang", Message(Sub() Main = Open()))
+        Assert.Equal("Quarzo", Main.lblFosc.Text)
     End Sub
 End Class

@@ -34,5 +34,7 @@ Public Class StartTests
     Public Sub SettingsThatAreNotValidXmlLoadAsNothing()
         Make("settings.xml", "<settings><language>")
         Assert.Null(New PicTimer.settings().Load(IO.Path.Combine(Dir, "settings.xml")))
+        ' The window still opens, with the default settings.
+        Assert.True(LanguageItem(Open(), "English").Checked)
     End Sub
 End Class
