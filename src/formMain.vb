@@ -182,8 +182,7 @@ Public Class formMain
     Private Sub btnFoscMU_Click(sender As Object, e As EventArgs) Handles btnFoscMU.Click
         'Rileva lo switch su MHz -> KHz -> Hz -> MHz
         switchFoscMU += 1
-        ' The cycle relies on the enum order MHz = 0, KHz = 1, Hz = 2.
-        If switchFoscMU > 2 Then switchFoscMU = FoscMU.MHz
+        If switchFoscMU > FoscMU.Hz Then switchFoscMU = FoscMU.MHz
         'Setta il bottone di controllo
         btnFoscMU.Text = switchFoscMU.ToString
         'Ricalcola tempi
@@ -193,8 +192,7 @@ Public Class formMain
     Private Sub BtnTimeMU_Click(sender As Object, e As EventArgs) Handles BtnTimeMU.Click
         'Rileva lo switch su Secondi -> millisecondi -> microsecondi -> nanosecondi -> Secondi
         switchTimeMU += 1
-        ' The cycle relies on the enum order S = 0, mS = 1, µS = 2, nS = 3.
-        If switchTimeMU > 3 Then switchTimeMU = TimeMU.S
+        If switchTimeMU > TimeMU.nS Then switchTimeMU = TimeMU.S
         'Setta il bottone di controllo
         BtnTimeMU.Text = switchTimeMU.ToString
         'Cambia tutte le label che visualizzano l'unita di misura dei tempi
@@ -271,7 +269,7 @@ Public Class formMain
 
 
         Dim TMR0Preload As Integer
-        Dim TMR0PreloadEN As Integer
+        Dim BestTMR0Preload As Integer
         Dim RealTime As Double
         Dim ErrPerc As Double
         Dim BestErrPerc As Double
@@ -322,12 +320,12 @@ Public Class formMain
                 HaveValidValue = True
                 BestErrPerc = Math.Abs(ErrPerc)
                 BestPSIndex = i
-                TMR0PreloadEN = TMR0Preload
+                BestTMR0Preload = TMR0Preload
             End If
             If HaveValidValue Then
                 If Math.Abs(ErrPerc) < BestErrPerc And (TMR0Preload >= 0 And TMR0Preload <= 255) Then
                     BestErrPerc = Math.Abs(ErrPerc)
-                    TMR0PreloadEN = TMR0Preload
+                    BestTMR0Preload = TMR0Preload
                     BestPSIndex = i
                 End If
             End If
@@ -361,7 +359,7 @@ Public Class formMain
             MessageBox.Show(Lang.err_novalidvalues, Lang.warning, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
         'Setta il Prescaler e TMR0Preload rilevanti
-        Recalc(TMR0PreloadEN, PSArray(BestPSIndex))
+        Recalc(BestTMR0Preload, PSArray(BestPSIndex))
     End Sub
 #End Region
 
