@@ -207,8 +207,7 @@ Public Class formMain
         End Select
         If txtTimeObtained.TextLength > 0 Then
             ' The stored seconds are rescaled to the new unit. The text box is not parsed.
-            Dim ShownTime As Double = TimeObtained * 10 ^ DT
-            txtTimeObtained.Text = ShownTime.ToString("F4")
+            txtTimeObtained.Text = (TimeObtained * 10 ^ DT).ToString("F4")
         End If
     End Sub
 #End Region
@@ -310,11 +309,11 @@ Public Class formMain
             ' times the prescaler. The Integer conversion rounds to the nearest whole count.
             ' Example: 4 MHz, 1 mS, prescaler 4 gives 0.001 / (1E-6 * 4) = 250 counts, so the
             ' preload is 6.
-            TMR0Preload = CType(256 - CType(TimeWanted, Double) / ((4 / FoscHz) * PSArray(i)), Integer)
+            TMR0Preload = CType(256 - TimeWanted / ((4 / FoscHz) * PSArray(i)), Integer)
             ' Real time comes from the rounded preload, so the error below shows the rounding. In
             ' the example (256 - 6) * 1E-6 * 4 = 0.001 s, an error of 0%.
             RealTime = (256 - TMR0Preload) * (4 / FoscHz) * PSArray(i)
-            ErrPerc = ((RealTime - CType(TimeWanted, Decimal)) / CType(TimeWanted, Decimal)) * 100
+            ErrPerc = ((RealTime - TimeWanted) / TimeWanted) * 100
             'Rileva il BestFit (Solo il primo ha la colorazione corretta)
             If TMR0Preload >= 0 And TMR0Preload <= 255 And Not HaveValidValue Then
                 HaveValidValue = True
@@ -334,7 +333,7 @@ Public Class formMain
             If PSArray(i) = 1 Then
                 DG1.Item(0, i).Value = "OFF"
             Else
-                DG1.Item(0, i).Value = "1:" & CType(PSArray(i), String)
+                DG1.Item(0, i).Value = "1:" & PSArray(i)
             End If
             DG1.Item(1, i).Value = TMR0Preload
             If TMR0Preload >= 0 And TMR0Preload <= 255 Then
@@ -348,7 +347,7 @@ Public Class formMain
             End If
 
             'Rileva quanto vale il minimo tempo assumibile
-            If RealTime < CType(Tmin, Double) Then
+            If RealTime < Tmin Then
                 DG1.Rows.Item(i).DefaultCellStyle = NotMatchStyle
             End If
         Next
@@ -425,7 +424,7 @@ Public Class formMain
                         ' The error is signed: a positive value means the real time is longer than
                         ' wanted.
                         ErrPerc = ((TimeObtained - TimeWanted) / TimeWanted) * 100
-                        lblErrore.Text = Replace(Lang.errorrelatedto, "%s", txtTimeWanted.Text) & CType(switchTimeMU.ToString, String) & ": " & ErrPerc.ToString("F2") & "%"
+                        lblErrore.Text = Replace(Lang.errorrelatedto, "%s", txtTimeWanted.Text) & switchTimeMU.ToString & ": " & ErrPerc.ToString("F2") & "%"
                     Else
                         lblErrore.Text = ""
                     End If
